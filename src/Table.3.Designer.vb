@@ -1,0 +1,4 @@
+Partial Class Table
+    Inherits System.Windows.Forms.Form
+
+End Class
