@@ -338,7 +338,7 @@ Module ModPublicFunctions
                                 For j = 1 To 48
                                     If Cards(j).Position = WhichBot Then
                                         If Cards(j).TheSuit = WhichSuit Then
-                                            If Cards(j).Rank = Ranks.Ace Then
+                                            If Cards(j).Rank = Ranks.Ten Then
                                                 ' we can return this card
                                                 CheckPlayTenTrumps = j
                                                 Exit Function

@@ -63,26 +63,26 @@ Partial Public Class Table
                 PlayerBids(East) = 0
             End If
 
-            If PlayerBids(East) > PlayerBids(North) And PlayerBids(East) > PlayerBids(South) And PlayerBids(East) > PlayerBids(West) Then
+            If PlayerBids(North) > PlayerBids(East) And PlayerBids(North) > PlayerBids(South) And PlayerBids(North) > PlayerBids(West) Then
                 PlayerLeading = Players.North
                 UpdateStatus(My.Settings.PartnerName & " won the bid and will now lead a card.", 1)
-                LblPTeamBid.Text = "Bid:" & PlayerBids(East)
+                LblPTeamBid.Text = "Bid:" & PlayerBids(North)
                 LblPBid.Text = "Bid"
                 PlayerBids(South) = 0
                 LblBidE.Text = " Bid"
-                PlayerBids(North) = 0
+                PlayerBids(East) = 0
                 LblWBid.Text = " Bid"
                 PlayerBids(West) = 0
             End If
 
-            If PlayerBids(North) > PlayerBids(West) And PlayerBids(North) > PlayerBids(South) And PlayerBids(North) > PlayerBids(East) Then
+            If PlayerBids(East) > PlayerBids(West) And PlayerBids(East) > PlayerBids(South) And PlayerBids(East) > PlayerBids(North) Then
                 PlayerLeading = Players.East
                 UpdateStatus(My.Settings.EastName & " won the bid and will now lead a card.", 1)
-                LblWteamBid.Text = "Bid:" & PlayerBids(North)
+                LblWteamBid.Text = "Bid:" & PlayerBids(East)
                 LblPBid.Text = "Bid"
                 PlayerBids(South) = 0
                 LblBidN.Text = " Bid"
-                PlayerBids(East) = 0
+                PlayerBids(North) = 0
                 LblWBid.Text = " Bid"
                 PlayerBids(West) = 0
             End If

@@ -34,8 +34,8 @@ Partial Public Class Table
             [Card].Tag = i
             [Card].Parent = Me
             AddHandler [Card].Click, AddressOf card_Click
-            Me.TheCards(i) = [Card]
-            Me.TheCards(i).Visible = False
+            TheCards(i) = [Card]
+            TheCards(i).Visible = False
         Next
     End Sub
 
@@ -87,6 +87,16 @@ Partial Public Class Table
         EName = InputBox("Please enter your East's name", "Enter name for East Player")
         My.Settings.EastName = EName
         LblEName.Text = My.Settings.EastName
+        My.Settings.Save()
+    End Sub
+
+    Private Sub ChangeTargetScoreToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangeTargetScoreToolStripMenuItem.Click
+        Dim TScore As String
+        ' An answer that is not a number, such as the empty string of Cancel, keeps the target.
+        TScore = InputBox("Please enter the target score", "Change Target Score")
+        If Not IsNumeric(TScore) Then Exit Sub
+        My.Settings.TargetScore = CInt(TScore)
+        LblTargetScoreII.Text = " Target " + CStr(My.Settings.TargetScore)
         My.Settings.Save()
     End Sub
 

@@ -1,0 +1,13 @@
+Public Class AboutBox1
+
+    Private Sub AboutBox1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Me.Text = "About " + My.Application.Info.Title
+        LblProductName.Text = My.Application.Info.ProductName
+        LblVersion.Text = "Version " + My.Application.Info.Version.ToString()
+    End Sub
+
+    Private Sub OKButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OKButton.Click
+        Me.Close()
+    End Sub
+
+End Class
