@@ -298,6 +298,11 @@ Public Class JobTests
                         Assert.Equal("Bid Euchre Yes No", Asked.Trim())
                         Assert.True(Main.Visible)
                     Next
+                    ' Mono's MessageBox leaves its form owned by the table, undisposed; its finalizer
+                    ' would lay out the table at the process's end, after the card images are gone.
+                    For Each Box In Main.OwnedForms
+                        Box.Dispose()
+                    Next
                 End Sub)
     End Sub
 End Class
