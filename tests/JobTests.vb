@@ -250,7 +250,7 @@ Public Class JobTests
     <Fact>
     Public Sub GameStatisticsShowTheCountsAndEraseThemOnlyOnYes()
         Gui.Run(Sub()
-                    Settings.NGWP = 3 : Settings.NGWOpp = 2
+                    Settings.NGWP = 3 : Settings.NGWOpp = 2 : Settings.Save()
                     Dim Shown As String = Nothing
                     Answer(Sub() Main.ViewGamesOneAndLostToolStripMenuItem.PerformClick(),
                            Sub(Box)
