@@ -26,7 +26,6 @@ Module ModMessagMsgBox
         Dim Words As New Label
         Words.Text = Prompt
         Words.AutoSize = True
-        Words.MaximumSize = New Size(400, 0)
         Words.Location = New Point(56, 12)
         Box.Controls.Add(Picture)
         Box.Controls.Add(Words)

@@ -211,7 +211,6 @@ Partial Public Class Table
     Private Sub Table_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Dim answer As DialogResult = MessageBox.Show(My.Settings.PlayerName + " are you sure you want to leave the game?", "Bid Euchre", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
         If answer = Windows.Forms.DialogResult.Yes Then
-            Application.Exit()
             End
         ElseIf answer = Windows.Forms.DialogResult.No Then
             e.Cancel = True

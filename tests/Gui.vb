@@ -9,7 +9,7 @@ Friend Class StopGame
 End Class
 
 ''' <summary>
-''' Starts the program as it starts itself (My.Application.Run, Table's default instance as the
+''' Starts the program as it starts itself (its Main, Table's default instance as the
 ''' main form) on a thread of its own, and runs each test's steps on that thread, where the
 ''' default instances live. The status and round number shown at the start are kept for the
 ''' start's test, since later games clear them.
@@ -37,7 +37,7 @@ Friend Module Gui
                                   Ready.Set()
                               End Sub
                     AddHandler Application.Idle, Started
-                    Bid_Euchre.My.MyProject.Application.Run(New String() {})
+                    GetType(Table).Assembly.EntryPoint.Invoke(Nothing, New Object() {New String() {}})
                 End Sub)
             Program.SetApartmentState(ApartmentState.STA)
             Program.IsBackground = True

@@ -16,6 +16,13 @@ Public Class JobTests
         Return {Settings.PlayerName, Settings.WestName, Settings.PartnerName, Settings.EastName}(Seat - 1)
     End Function
 
+    ''' <summary>How many pixels inside its border a label draws in other than its back colour.</summary>
+    Private Shared Function Ink(Shown As Label) As Integer
+        Dim Shot As New Drawing.Bitmap(Shown.Width, Shown.Height)
+        Shown.DrawToBitmap(Shot, New Drawing.Rectangle(Drawing.Point.Empty, Shot.Size))
+        Return Enumerable.Range(3, Shot.Width - 6).Sum(Function(x) Enumerable.Range(3, Shot.Height - 6).Count(Function(y) Shot.GetPixel(x, y).ToArgb() <> Shown.BackColor.ToArgb()))
+    End Function
+
     <Fact>
     Public Sub StartShowsTheSavedNamesTargetRoundAndWelcome()
         Gui.Run(Sub()
@@ -28,6 +35,9 @@ Public Class JobTests
                     Assert.Equal(" Target " & Settings.TargetScore, Main.LblTargetScoreII.Text)
                     Assert.Equal("Round No. 0", StartRound)
                     Assert.StartsWith(Settings.PlayerName & " Welcome to a new session of Bid Euchre.", StartStatus)
+                    For Each Shown In {Main.LblSname, Main.LblName, Main.lblWname, Main.LblEName, Main.LblTargetScoreII, Main.LblRndNumber}
+                        Assert.True(Ink(Shown) > 0, Shown.Name & " draws no text.")
+                    Next
                 End Sub)
     End Sub
 
@@ -179,6 +189,13 @@ Public Class JobTests
                 End Sub)
     End Sub
 
+    ''' <summary>Whether each label of a box has room for its whole text and lies inside the box.</summary>
+    Private Shared Function ShowsAll(Box As Form) As Boolean
+        Using Measure = Drawing.Graphics.FromImage(New Drawing.Bitmap(1, 1))
+            Return Box.Controls.OfType(Of Label).All(Function(L) Box.ClientRectangle.Contains(L.Bounds) AndAlso New Drawing.RectangleF(Drawing.PointF.Empty, L.ClientSize).Contains(New Drawing.RectangleF(Drawing.PointF.Empty, Measure.MeasureString(L.Text, L.Font))))
+        End Using
+    End Function
+
     <Fact>
     Public Sub AMadeBidScoresItsTricksAFailedBidLosesItAndTheTargetWinsTheGame()
         Gui.Run(Sub()
@@ -191,7 +208,7 @@ Public Class JobTests
                                     PTeamScores = 0 : WTeamScores = 0
                                     Play(Sub() RunPrivate("GetHandPoints"),
                                          Dialog:=Sub(Box)
-                                                     Seen.Add(Words(Box) & " / " & PTeamScores & ":" & WTeamScores & " / " & Main.LblYourTeamScore.Text)
+                                                     Seen.Add(If(ShowsAll(Box), "", "Cut short: ") & Words(Box) & " / " & PTeamScores & ":" & WTeamScores & " / " & Main.LblYourTeamScore.Text)
                                                      Click(Box, Buttons(Box)(0).Text)
                                                  End Sub,
                                          Bid:=AddressOf Halt)
@@ -284,6 +301,36 @@ Public Class JobTests
                     Assert.Contains("right bower", Shown)
                     Assert.False(Bid_Euchre.My.MyProject.Forms.Help1.Visible)
                 End Sub)
+    End Sub
+
+    ''' <summary>Runs xdotool with the arguments given and returns what it prints.</summary>
+    Private Shared Function Xdo(ParamArray Args() As String) As String
+        Dim Tool = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("xdotool", String.Join(" ", Args)) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim Said = Tool.StandardOutput.ReadToEnd()
+        Tool.WaitForExit()
+        Return Said
+    End Function
+
+    <Fact>
+    Public Sub ExitAnsweredYesAndYesEndsTheProgram()
+        ' End ends the whole process, so a second copy of the program is started and clicked.
+        Dim Program = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo("mono", """" & GetType(Table).Assembly.Location & """") With {.UseShellExecute = False})
+        Try
+            Dim Window = Xdo("search", "--sync", "--onlyvisible", "--pid", CStr(Program.Id), "--name", "'^Bid Euchre$'").Split()(0)
+            Threading.Thread.Sleep(2000)
+            Dim Place = Xdo("getwindowgeometry", "--shell", Window).Split().Select(Function(l) l.Split("="c)).Where(Function(p) p.Length = 2).ToDictionary(Function(p) p(0), Function(p) CInt(p(1)))
+            Xdo("mousemove", CStr(Place("X") + 47), CStr(Place("Y") + 14), "click", "1")
+            Threading.Thread.Sleep(700)
+            Xdo("mousemove", CStr(Place("X") + 62), CStr(Place("Y") + 61), "click", "1")
+            ' Yes is each question's first button: Return answers it, until the program ends.
+            For Question = 1 To 5
+                If Program.WaitForExit(1500) Then Exit For
+                Xdo("key", "Return")
+            Next
+            Assert.True(Program.WaitForExit(3000), "The program asks again and does not end.")
+        Finally
+            If Not Program.HasExited Then Program.Kill()
+        End Try
     End Sub
 
     <Fact>

@@ -18,6 +18,16 @@ Namespace My
         Protected Overrides Sub OnCreateMainForm()
             Me.MainForm = Global.Bid_Euchre.Table
         End Sub
+
+        ''' <summary>
+        ''' Read by the compiler's Main: under Mono a label with a border draws its text only with
+        ''' compatible text rendering on.
+        ''' </summary>
+        Protected Shared Shadows ReadOnly Property UseCompatibleTextRendering() As Boolean
+            Get
+                Return True
+            End Get
+        End Property
     End Class
 
 End Namespace
