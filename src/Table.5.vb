@@ -271,7 +271,7 @@ Partial Public Class Table
                     My.Settings.Save()
                     ModMessagMsgBox.Result = MBox("Your opponents also won the game having reached the target score. Play another game or exit?", "Play", "Exit", , 1, "Play again?")
                     ' Message 0 resets GameStarted so the next deal cuts for a new dealer. Any
-                    ' other value closes the form and ends the application.
+                    ' other value closes the form, which asks first; on No the next hand is dealt.
                     If ModMessagMsgBox.Message = 0 Then
                         GameStarted = False
                         ' Each new hand is dealt from inside this call, so DealTheCards and
@@ -281,7 +281,6 @@ Partial Public Class Table
                         Exit Sub
                     Else
                         Me.Close()
-                        Application.Exit()
                     End If
                 End If
                 ' The next hand starts here, before the TeambidP block below is reached, so that
@@ -305,7 +304,6 @@ Partial Public Class Table
                         Exit Sub
                     Else
                         Me.Close()
-                        Application.Exit()
                     End If
                 End If
                 DealTheCards()
@@ -333,7 +331,6 @@ Partial Public Class Table
                         Exit Sub
                     Else
                         Me.Close()
-                        Application.Exit()
                     End If
                 End If
                 DealTheCards()
@@ -353,7 +350,6 @@ Partial Public Class Table
                         Exit Sub
                     Else
                         Me.Close()
-                        Application.Exit()
                     End If
                 End If
                 DealTheCards()

@@ -196,7 +196,6 @@ Partial Public Class Table
             ' Me.Close raises FormClosing, which shows its own Yes/No question; answering No there
             ' sets Cancel and the form stays open.
             Me.Close()
-            Application.Exit()
         ElseIf answer = Windows.Forms.DialogResult.No Then
             ' Nothing much to do here
         End If

@@ -141,15 +141,18 @@ Friend Module Gui
         Return String.Join(" ", {Box.Text}.Concat(Box.Controls.Cast(Of Control).Select(Function(c) Words(c))).Where(Function(t) t <> ""))
     End Function
 
-    ''' <summary>Runs Start while a timer answers the first modal dialog with Answer.</summary>
-    Friend Sub Answer(Start As Action, Answer As Action(Of Form))
-        Dim Clock As New Windows.Forms.Timer With {.Interval = 20}
+    ''' <summary>
+    ''' Runs Start while a timer answers each modal dialog that opens with the next of Answers;
+    ''' the last one answers any more.
+    ''' </summary>
+    Friend Sub Answer(Start As Action, ParamArray Answers() As Action(Of Form))
+        Dim Clock As New Windows.Forms.Timer With {.Interval = 20}, Answered As New List(Of Form)
         AddHandler Clock.Tick,
             Sub()
                 Dim Box As Form = OpenDialog()
-                If Box Is Nothing Then Exit Sub
-                Clock.Stop()
-                Answer(Box)
+                If Box Is Nothing OrElse Answered.Contains(Box) Then Exit Sub
+                Answered.Add(Box)
+                Answers(Math.Min(Answered.Count, Answers.Length) - 1)(Box)
             End Sub
         Clock.Start()
         Start()

@@ -336,15 +336,19 @@ Public Class JobTests
     <Fact>
     Public Sub ExitAndClosingAskFirstAndNoKeepsTheWindow()
         Gui.Run(Sub()
-                    For Each Leave In New Action() {Sub() Main.ExitToolStripMenuItem.PerformClick(), Sub() Main.Close()}
-                        Dim Asked As String = Nothing
-                        Answer(Leave, Sub(Box)
-                                          Asked = Words(Box)
-                                          Click(Box, "No")
-                                      End Sub)
-                        Assert.Equal("Bid Euchre Yes No", Asked.Trim())
-                        Assert.True(Main.Visible)
-                    Next
+                    Dim Asked As New List(Of String)
+                    Dim Reply = Function(Button As String) New Action(Of Form)(Sub(Box)
+                                                                                   Asked.Add(Words(Box).Trim())
+                                                                                   Click(Box, Button)
+                                                                               End Sub)
+                    ' Yes to the menu's question, No to the closing question; any more is answered No.
+                    Answer(Sub() Main.ExitToolStripMenuItem.PerformClick(), Reply("Yes"), Reply("No"))
+                    Assert.Equal({"Bid Euchre Yes No", "Bid Euchre Yes No"}, Asked.ToArray())
+                    Assert.True(Main.Visible)
+                    Asked.Clear()
+                    Answer(Sub() Main.Close(), Reply("No"))
+                    Assert.Equal({"Bid Euchre Yes No"}, Asked.ToArray())
+                    Assert.True(Main.Visible)
                     ' Mono's MessageBox leaves its form owned by the table, undisposed; its finalizer
                     ' would lay out the table at the process's end, after the card images are gone.
                     For Each Box In Main.OwnedForms
