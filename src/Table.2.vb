@@ -536,8 +536,8 @@ Partial Public Class Table
                 For X = 1 To 48
 
                     If Cards(X).Position = CType(Who, CardWhere) Then       'if card X is still in Who's hand then you
-                        StartCard = X                                       'play it
-                        StartSuit = Cards(X).TheSuit
+                        ThirdCard = X                                       'play it
+                        ThirdSuit = Cards(X).TheSuit
                         Call PlayTheCard(Who, ThirdCard, 3)
                         Exit Sub
                     End If

@@ -28,8 +28,8 @@ Partial Public Class Table
                     End If
                 Else
                     ' The lead does not beat both other cards, so the card to beat is the higher
-                    ' of second and third. This is tried only when both followed suit. Otherwise
-                    ' nothing is played in this branch and the scan below is reached.
+                    ' of second and third. This is tried only when both followed suit. Otherwise,
+                    ' or when nothing beats it, the lowest card of the led suit is played.
                     If Cards(SecondCard).TheSuit = StartSuit And Cards(ThirdCard).TheSuit = StartSuit Then
 
                         ' see if either card beats existing card
@@ -53,13 +53,13 @@ Partial Public Class Table
                             End If
                         End If
 
-                        FourthCard = GetLowestCardHandSuit(Who, StartSuit)
-                        If FourthCard > 0 Then
-                            FourthSuit = Cards(FourthCard).TheSuit
-                            Call PlayTheCard(Who, FourthCard, 4)
-                            Exit Sub
-                        End If
+                    End If
 
+                    FourthCard = GetLowestCardHandSuit(Who, StartSuit)
+                    If FourthCard > 0 Then
+                        FourthSuit = Cards(FourthCard).TheSuit
+                        Call PlayTheCard(Who, FourthCard, 4)
+                        Exit Sub
                     End If
                 End If
             Else
@@ -75,8 +75,8 @@ Partial Public Class Table
             'end start suit
             For c = 1 To 48
                 If Cards(c).Position = Who Then
-                    StartCard = c
-                    StartSuit = Cards(c).TheSuit
+                    FourthCard = c
+                    FourthSuit = Cards(c).TheSuit
                     Call PlayTheCard(Who, FourthCard, 4)
                     Exit Sub
                 End If
@@ -268,8 +268,8 @@ Partial Public Class Table
             'otherwise play any card
             For i = 1 To 48
                 If Cards(i).Position = Who Then
-                    StartCard = i
-                    StartSuit = Cards(i).TheSuit
+                    FourthCard = i
+                    FourthSuit = Cards(i).TheSuit
                     Call PlayTheCard(Who, FourthCard, 4)
                     Exit Sub
                 End If

@@ -172,6 +172,7 @@ Partial Public Class Table
             'If you get the bottom message (before initial switch)then first player with NO trumps could not find a card to play
             '       because either cards still in play pile or they bid and are the dealer player - check it out...
             MsgBox(" if you are here then first player with NO trumps could not find a card to play")
+            Exit Sub
 
         End If
 

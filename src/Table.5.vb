@@ -391,6 +391,8 @@ Partial Public Class Table
             Exit Sub
         End If
 
+        ' Only the tricks button checked now sets the bid, so a refused earlier bid is not kept.
+        PlayerBids(1) = 0
         ' In VB this line assigns 1 And CInt(RBIpass.Checked = False). CInt(True) is -1, with all
         ' bits set, so the And leaves the bid unchanged, e.g. 12 And -1 = 12. A pass has already
         ' returned above, so the mask never zeroes the bid here.

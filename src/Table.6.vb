@@ -308,31 +308,32 @@ Partial Public Class Table
         ' bid.
         If DiamondPts > ClubsPts And DiamondPts > HeartsPts And DiamondPts > SpadesPts Then
             If DiamondPts > 100 Then
-                ' Score bands map to tricks. Between 100 and 120 gives 3, and each higher band
-                ' adds one, up to 10 above 190. Example: the 121-point Diamond hand scores 66 in
-                ' Hearts and 0 in Clubs and Spades, so it bids 4 in Diamonds.
+                ' Score bands map to tricks. Above 100 and below 120 gives 3, from 120 each band
+                ' of ten adds one, except that 130 to 149 gives 5, up to 10 from 190. Example: the
+                ' 121-point Diamond hand scores 66 in Hearts and 0 in Clubs and Spades, so it
+                ' bids 4 in Diamonds.
                 If DiamondPts > 100 And DiamondPts < 120 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 3
-                ElseIf DiamondPts > 120 And DiamondPts < 130 Then
+                ElseIf DiamondPts >= 120 And DiamondPts < 130 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 4
-                ElseIf DiamondPts > 130 And DiamondPts < 140 Then
+                ElseIf DiamondPts >= 130 And DiamondPts < 150 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 5
-                ElseIf DiamondPts > 150 And DiamondPts < 160 Then
+                ElseIf DiamondPts >= 150 And DiamondPts < 160 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 6
-                ElseIf DiamondPts > 160 And DiamondPts < 170 Then
+                ElseIf DiamondPts >= 160 And DiamondPts < 170 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 7
-                ElseIf DiamondPts > 170 And DiamondPts < 180 Then
+                ElseIf DiamondPts >= 170 And DiamondPts < 180 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 8
-                ElseIf DiamondPts > 180 And DiamondPts < 190 Then
+                ElseIf DiamondPts >= 180 And DiamondPts < 190 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 9
-                ElseIf DiamondPts > 190 Then
+                ElseIf DiamondPts >= 190 Then
                     BidSuit(CInt(Who)) = Suits.Diamonds
                     Return 10
                 End If
@@ -343,25 +344,25 @@ Partial Public Class Table
                 If ClubsPts > 100 And ClubsPts < 120 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 3
-                ElseIf ClubsPts > 120 And ClubsPts < 130 Then
+                ElseIf ClubsPts >= 120 And ClubsPts < 130 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 4
-                ElseIf ClubsPts > 130 And ClubsPts < 140 Then
+                ElseIf ClubsPts >= 130 And ClubsPts < 150 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 5
-                ElseIf ClubsPts > 150 And ClubsPts < 160 Then
+                ElseIf ClubsPts >= 150 And ClubsPts < 160 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 6
-                ElseIf ClubsPts > 160 And ClubsPts < 170 Then
+                ElseIf ClubsPts >= 160 And ClubsPts < 170 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 7
-                ElseIf ClubsPts > 170 And ClubsPts < 180 Then
+                ElseIf ClubsPts >= 170 And ClubsPts < 180 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 8
-                ElseIf ClubsPts > 180 And ClubsPts < 190 Then
+                ElseIf ClubsPts >= 180 And ClubsPts < 190 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 9
-                ElseIf ClubsPts > 190 Then
+                ElseIf ClubsPts >= 190 Then
                     BidSuit(CInt(Who)) = Suits.Clubs
                     Return 10
                 End If
@@ -372,25 +373,25 @@ Partial Public Class Table
                 If HeartsPts > 100 And HeartsPts < 120 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 3
-                ElseIf HeartsPts > 120 And HeartsPts < 130 Then
+                ElseIf HeartsPts >= 120 And HeartsPts < 130 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 4
-                ElseIf HeartsPts > 130 And HeartsPts < 140 Then
+                ElseIf HeartsPts >= 130 And HeartsPts < 150 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 5
-                ElseIf HeartsPts > 150 And HeartsPts < 160 Then
+                ElseIf HeartsPts >= 150 And HeartsPts < 160 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 6
-                ElseIf HeartsPts > 160 And HeartsPts < 170 Then
+                ElseIf HeartsPts >= 160 And HeartsPts < 170 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 7
-                ElseIf HeartsPts > 170 And HeartsPts < 180 Then
+                ElseIf HeartsPts >= 170 And HeartsPts < 180 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 8
-                ElseIf HeartsPts > 180 And HeartsPts < 190 Then
+                ElseIf HeartsPts >= 180 And HeartsPts < 190 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 9
-                ElseIf HeartsPts > 190 Then
+                ElseIf HeartsPts >= 190 Then
                     BidSuit(CInt(Who)) = Suits.Hearts
                     Return 10
                 End If
@@ -401,25 +402,25 @@ Partial Public Class Table
                 If SpadesPts > 100 And SpadesPts < 120 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 3
-                ElseIf SpadesPts > 120 And SpadesPts < 130 Then
+                ElseIf SpadesPts >= 120 And SpadesPts < 130 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 4
-                ElseIf SpadesPts > 130 And SpadesPts < 140 Then
+                ElseIf SpadesPts >= 130 And SpadesPts < 150 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 5
-                ElseIf SpadesPts > 150 And SpadesPts < 160 Then
+                ElseIf SpadesPts >= 150 And SpadesPts < 160 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 6
-                ElseIf SpadesPts > 160 And SpadesPts < 170 Then
+                ElseIf SpadesPts >= 160 And SpadesPts < 170 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 7
-                ElseIf SpadesPts > 170 And SpadesPts < 180 Then
+                ElseIf SpadesPts >= 170 And SpadesPts < 180 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 8
-                ElseIf SpadesPts > 180 And SpadesPts < 190 Then
+                ElseIf SpadesPts >= 180 And SpadesPts < 190 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 9
-                ElseIf SpadesPts > 190 Then
+                ElseIf SpadesPts >= 190 Then
                     BidSuit(CInt(Who)) = Suits.Spades
                     Return 10
                 End If

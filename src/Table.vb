@@ -17,6 +17,7 @@ Partial Public Class Table
           New Point(0, 0), New Point(Me.Width, 23), _
           Color.DarkGreen, Color.MediumSpringGreen)
         g.FillRectangle(bgBrush, Me.ClientRectangle)
+        bgBrush.Dispose()
     End Sub
 
     ''' <summary>
@@ -58,9 +59,9 @@ Partial Public Class Table
 
     Private Sub EnterYourNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterYourNameToolStripMenuItem.Click
         Dim Yname As String
-        ' A cancelled InputBox returns an empty string, and that string is still saved as the
-        ' name.
+        ' A cancelled InputBox returns an empty string, which keeps the name.
         Yname = InputBox("Please enter your name", "Enter your name")
+        If Yname = "" Then Exit Sub
         My.Settings.PlayerName = Yname
         LblSname.Text = My.Settings.PlayerName
         My.Settings.Save()
@@ -69,6 +70,7 @@ Partial Public Class Table
     Private Sub EnterWestNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterWestNameToolStripMenuItem.Click
         Dim WName As String
         WName = InputBox("Please enter your West's name", "Enter name for West Player")
+        If WName = "" Then Exit Sub
         My.Settings.WestName = WName
         lblWname.Text = My.Settings.WestName
         My.Settings.Save()
@@ -77,6 +79,7 @@ Partial Public Class Table
     Private Sub EnterPartnerNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterPartnerNameToolStripMenuItem.Click
         Dim Pname As String
         Pname = InputBox("Please enter your partner's name", "Enter name for your partner.")
+        If Pname = "" Then Exit Sub
         My.Settings.PartnerName = Pname
         LblName.Text = My.Settings.PartnerName
         My.Settings.Save()
@@ -85,6 +88,7 @@ Partial Public Class Table
     Private Sub EnterEastNameToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EnterEastNameToolStripMenuItem.Click
         Dim EName As String
         EName = InputBox("Please enter your East's name", "Enter name for East Player")
+        If EName = "" Then Exit Sub
         My.Settings.EastName = EName
         LblEName.Text = My.Settings.EastName
         My.Settings.Save()

@@ -22,7 +22,7 @@ Module ModVariables
     ''' </summary>
     Public HandNumber As Byte
     ''' <summary>
-    ''' lngTickStore is a Long so that adding DelayMS to an unsigned tick count cannot overflow in
+    ''' lngTickStore is a Long so that subtracting it from an unsigned tick count cannot overflow in
     ''' PauseIt.
     ''' </summary>
     Public lngTickStore As Long, GameStarted As Boolean, Trumps As Suits, TheCards(48) As PictureBox, ActionCompleted As Boolean
@@ -748,8 +748,9 @@ Module ModVariables
         lngTickStore = GetTickCount
         ' The condition is tested before the first pass, so a DelayMS of zero or less returns at
         ' once without calling DoEvents. For example, a start of 1000 with DelayMS 500 loops until
-        ' the tick count reaches 1500.
-        Do Until lngTickStore + DelayMS <= GetTickCount
+        ' the tick count reaches 1500. The time passed is taken modulo 2^32, so it stays right
+        ' when the tick count wraps to 0 after 49.7 days.
+        Do Until ((GetTickCount - lngTickStore) And &HFFFFFFFFL) >= DelayMS
             My.Application.DoEvents()
         Loop
     End Sub

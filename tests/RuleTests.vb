@@ -54,6 +54,12 @@ Public Class RuleTests
                     ' no trumps: queen of clubs, ace of diamonds, king of clubs, nine of clubs
                     Trumps = Suits.NoSuit
                     Assert.Equal({Players.West, Players.West, Players.East, Players.East}, Trick({17, 1, 15, 23}))
+                    ' queen of clubs beaten by the king, the ace of diamonds discarded: South, played
+                    ' as a computer seat with the other ace of diamonds and the nine of clubs, follows
+                    Assert.Equal({Players.West, Players.North, Players.North}, Trick({17, 15, 1}))
+                    Cards(2).Position = ModVariables.CardWhere.HandS : Cards(23).Position = ModVariables.CardWhere.HandS
+                    RunPrivate("PlayFourCard", Players.South)
+                    Assert.Equal(23, FourthCard)
                 End Sub)
     End Sub
 
@@ -67,6 +73,11 @@ Public Class RuleTests
                     Arrange(Function(i) If({7, 1, 3, 31}.Contains(i), Players.West, Players.NoPlayer))
                     Assert.Equal(4, RunPrivate("ComputerBid", Players.West))
                     Assert.Equal(Suits.Diamonds, BidSuit(2))
+                    ' both jacks with the ace and queen of diamonds: 120 points, with the king too 145
+                    Arrange(Function(i) If({7, 8, 1, 5}.Contains(i), Players.West, Players.NoPlayer))
+                    Assert.Equal(4, RunPrivate("ComputerBid", Players.West))
+                    Arrange(Function(i) If({7, 8, 1, 3, 5}.Contains(i), Players.West, Players.NoPlayer))
+                    Assert.Equal(5, RunPrivate("ComputerBid", Players.West))
                     ' jack, ace and nine of each suit: 108 points in every suit, six in no trumps
                     Dim Even = {7, 1, 11, 31, 25, 35, 19, 13, 23, 43, 37, 47}
                     Arrange(Function(i) If(Even.Contains(i), Players.West, Players.NoPlayer))
