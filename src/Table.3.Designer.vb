@@ -1,4 +1,0 @@
-Partial Class Table
-    Inherits System.Windows.Forms.Form
-
-End Class
