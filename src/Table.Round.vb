@@ -8,7 +8,7 @@ Partial Public Class Table
         ClearTable()
 
         Randomize()
-        Dim ooo, ppp, qqq, rrr As Byte
+        Dim DealRound As Byte
 
         ' On the first hand the dealer is chosen at random. After that the deal rotates East,
         ' South, West, North and back to East. The seat after the dealer always bids and leads
@@ -71,7 +71,7 @@ Partial Public Class Table
         ' rounds of four give every seat 12 cards, matching the 12 tricks played below. The final
         ' Else covers dealer South.
         If Dealer = Players.West Then
-            For ooo = 1 To 12
+            For DealRound = 1 To 12
                 MoveCardNorth()
                 MoveCardEast()
                 MoveCardSouth()
@@ -80,7 +80,7 @@ Partial Public Class Table
 
         Else
             If Dealer = Players.North Then
-                For ppp = 1 To 12
+                For DealRound = 1 To 12
                     MoveCardEast()
                     MoveCardSouth()
                     MoveCardWest()
@@ -88,14 +88,14 @@ Partial Public Class Table
                 Next
             Else
                 If Dealer = Players.East Then
-                    For qqq = 1 To 12
+                    For DealRound = 1 To 12
                         MoveCardSouth()
                         MoveCardWest()
                         MoveCardNorth()
                         MoveCardEast()
                     Next
                 Else
-                    For rrr = 1 To 12
+                    For DealRound = 1 To 12
                         MoveCardWest()
                         MoveCardNorth()
                         MoveCardEast()
@@ -112,7 +112,7 @@ Partial Public Class Table
 
         ' Each branch plays the four seats clockwise from the leader. The Playing* fields are set
         ' before each computer seat plays, so they name the seat whose card is going down.
-        For qttyx As Integer = 1 To 12
+        For TrickNumber As Integer = 1 To 12
 
             If PlayerLeading = Players.South Then
                 'Play South across the board partner
@@ -147,7 +147,7 @@ Partial Public Class Table
                     Application.DoEvents()
                 Loop Until ActionCompleted = True
                 ActionCompleted = False
-                If qttyx = 12 Then
+                If TrickNumber = 12 Then
                     Exit For
                 End If
             Else
@@ -176,7 +176,7 @@ Partial Public Class Table
                         Application.DoEvents()
                     Loop Until ActionCompleted = True
                     ActionCompleted = False
-                    If qttyx = 12 Then
+                    If TrickNumber = 12 Then
                         Exit For
                     End If
                 Else
@@ -205,7 +205,7 @@ Partial Public Class Table
                             Application.DoEvents()
                         Loop Until ActionCompleted = True
                         ActionCompleted = False
-                        If qttyx = 12 Then
+                        If TrickNumber = 12 Then
                             Exit For
                         End If
                     ElseIf PlayerLeading = Players.East Then
@@ -232,13 +232,13 @@ Partial Public Class Table
                             Application.DoEvents()
                         Loop Until ActionCompleted = True
                         ActionCompleted = False
-                        If qttyx = 12 Then
+                        If TrickNumber = 12 Then
                             Exit For
                         End If
                     End If
                 End If
             End If
-        Next qttyx
+        Next TrickNumber
 
         GetHandPoints()
 
@@ -359,7 +359,7 @@ Partial Public Class Table
 
     End Sub
 
-    Private Sub Button2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMakeBid.Click
+    Private Sub BtnMakeBid_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BtnMakeBid.Click
         If RBIpass.Checked = True Then
             ' A pass records 0 for this seat and clears every button, including Pass itself, so
             ' the next bidding turn starts blank.
