@@ -257,7 +257,7 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Returns the number of tricks a computer seat bids, or 0 for a pass. When it bids, it also
-    ''' records the chosen suit in BidSuit(CInt(Who)). GetBidWho reads BidSuit at 1 South, 2 West, 3
+    ''' records the chosen suit in BidSuit(Who). GetBidWho reads BidSuit at 1 South, 2 West, 3
     ''' North, 4 East, so the Players values must equal those indices.
     ''' </summary>
     Private Function ComputerBid(ByVal Who As Players) As Integer
@@ -313,28 +313,28 @@ Partial Public Class Table
                 ' 121-point Diamond hand scores 66 in Hearts and 0 in Clubs and Spades, so it
                 ' bids 4 in Diamonds.
                 If DiamondPts > 100 And DiamondPts < 120 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 3
                 ElseIf DiamondPts >= 120 And DiamondPts < 130 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 4
                 ElseIf DiamondPts >= 130 And DiamondPts < 150 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 5
                 ElseIf DiamondPts >= 150 And DiamondPts < 160 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 6
                 ElseIf DiamondPts >= 160 And DiamondPts < 170 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 7
                 ElseIf DiamondPts >= 170 And DiamondPts < 180 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 8
                 ElseIf DiamondPts >= 180 And DiamondPts < 190 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 9
                 ElseIf DiamondPts >= 190 Then
-                    BidSuit(CInt(Who)) = Suits.Diamonds
+                    BidSuit(Who) = Suits.Diamonds
                     Return 10
                 End If
             End If
@@ -342,28 +342,28 @@ Partial Public Class Table
         If ClubsPts > DiamondPts And ClubsPts > HeartsPts And ClubsPts > SpadesPts Then
             If ClubsPts > 100 Then
                 If ClubsPts > 100 And ClubsPts < 120 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 3
                 ElseIf ClubsPts >= 120 And ClubsPts < 130 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 4
                 ElseIf ClubsPts >= 130 And ClubsPts < 150 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 5
                 ElseIf ClubsPts >= 150 And ClubsPts < 160 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 6
                 ElseIf ClubsPts >= 160 And ClubsPts < 170 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 7
                 ElseIf ClubsPts >= 170 And ClubsPts < 180 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 8
                 ElseIf ClubsPts >= 180 And ClubsPts < 190 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 9
                 ElseIf ClubsPts >= 190 Then
-                    BidSuit(CInt(Who)) = Suits.Clubs
+                    BidSuit(Who) = Suits.Clubs
                     Return 10
                 End If
             End If
@@ -371,28 +371,28 @@ Partial Public Class Table
         If HeartsPts > DiamondPts And HeartsPts > ClubsPts And HeartsPts > SpadesPts Then
             If HeartsPts > 100 Then
                 If HeartsPts > 100 And HeartsPts < 120 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 3
                 ElseIf HeartsPts >= 120 And HeartsPts < 130 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 4
                 ElseIf HeartsPts >= 130 And HeartsPts < 150 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 5
                 ElseIf HeartsPts >= 150 And HeartsPts < 160 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 6
                 ElseIf HeartsPts >= 160 And HeartsPts < 170 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 7
                 ElseIf HeartsPts >= 170 And HeartsPts < 180 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 8
                 ElseIf HeartsPts >= 180 And HeartsPts < 190 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 9
                 ElseIf HeartsPts >= 190 Then
-                    BidSuit(CInt(Who)) = Suits.Hearts
+                    BidSuit(Who) = Suits.Hearts
                     Return 10
                 End If
             End If
@@ -400,28 +400,28 @@ Partial Public Class Table
         If SpadesPts > DiamondPts And SpadesPts > ClubsPts And SpadesPts > HeartsPts Then
             If SpadesPts > 100 Then
                 If SpadesPts > 100 And SpadesPts < 120 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 3
                 ElseIf SpadesPts >= 120 And SpadesPts < 130 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 4
                 ElseIf SpadesPts >= 130 And SpadesPts < 150 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 5
                 ElseIf SpadesPts >= 150 And SpadesPts < 160 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 6
                 ElseIf SpadesPts >= 160 And SpadesPts < 170 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 7
                 ElseIf SpadesPts >= 170 And SpadesPts < 180 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 8
                 ElseIf SpadesPts >= 180 And SpadesPts < 190 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 9
                 ElseIf SpadesPts >= 190 Then
-                    BidSuit(CInt(Who)) = Suits.Spades
+                    BidSuit(Who) = Suits.Spades
                     Return 10
                 End If
             End If
@@ -432,7 +432,7 @@ Partial Public Class Table
           HeartsPts > 100 And HeartsPts < 120 And _
           ClubsPts > 100 And ClubsPts < 120 And _
           DiamondPts > 100 And DiamondPts < 120 Then
-            BidSuit(CInt(Who)) = Suits.NoSuit
+            BidSuit(Who) = Suits.NoSuit
             ComputerBid = 6
         Else
             ComputerBid = 0

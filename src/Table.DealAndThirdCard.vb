@@ -535,7 +535,7 @@ Partial Public Class Table
 
                 For X = 1 To 48
 
-                    If Cards(X).Position = CType(Who, CardWhere) Then       'if card X is still in Who's hand then you
+                    If Cards(X).Position = Who Then       'if card X is still in Who's hand then you
                         ThirdCard = X                                       'play it
                         ThirdSuit = Cards(X).TheSuit
                         Call PlayTheCard(Who, ThirdCard, 3)
@@ -650,7 +650,7 @@ Partial Public Class Table
                 ' index.
                 For Y = 1 To 48
 
-                    If Cards(Y).Position = CType(Who, CardWhere) Then
+                    If Cards(Y).Position = Who Then
                         ThirdCard = Y
                         ThirdSuit = Cards(ThirdCard).TheSuit
 

@@ -478,9 +478,9 @@ Partial Public Class Table
 
                 ' Labels are rewritten only after the counters change, so the display always shows
                 ' the new totals.
-                LblWTeamTricks.Text = " Tricks: " & CStr(WTeamTricks)
+                LblWTeamTricks.Text = " Tricks: " & WTeamTricks
 
-                LblWTricks.Text = "Tricks: " & CStr(Tricks(2))
+                LblWTricks.Text = "Tricks: " & Tricks(2)
                 PlayerLeading = Players.West
             Case 4
 
@@ -489,10 +489,10 @@ Partial Public Class Table
                 Tricks(4) = Tricks(4) + 1
                 WTeamTricks = WTeamTricks + 1
 
-                LblWTeamTricks.Text = " Tricks: " & CStr(WTeamTricks)
+                LblWTeamTricks.Text = " Tricks: " & WTeamTricks
 
 
-                LblETricks.Text = "Tricks: " & CStr(Tricks(4))
+                LblETricks.Text = "Tricks: " & Tricks(4)
                 PlayerLeading = Players.East
             Case 1
                 ' Seat 1 is the human player, and the lead goes to Players.South, so seat 1 and
@@ -502,9 +502,9 @@ Partial Public Class Table
                 Tricks(1) = Tricks(1) + 1
                 PTeamTricks = PTeamTricks + 1
 
-                LblYourTeamTricks.Text = " Tricks: " & CStr(PTeamTricks)
+                LblYourTeamTricks.Text = " Tricks: " & PTeamTricks
 
-                LblPTricks.Text = "Tricks: " & CStr(Tricks(1))
+                LblPTricks.Text = "Tricks: " & Tricks(1)
                 PlayerLeading = Players.South
             Case 3
 
@@ -513,9 +513,9 @@ Partial Public Class Table
                 Tricks(3) = Tricks(3) + 1
                 PTeamTricks = PTeamTricks + 1
 
-                LblYourTeamTricks.Text = " Tricks: " & CStr(PTeamTricks)
+                LblYourTeamTricks.Text = " Tricks: " & PTeamTricks
 
-                LblNTricks.Text = "Tricks: " & CStr(Tricks(3))
+                LblNTricks.Text = "Tricks: " & Tricks(3)
                 PlayerLeading = Players.North
 
         End Select

@@ -393,21 +393,18 @@ Partial Public Class Table
 
         ' Only the tricks button checked now sets the bid, so a refused earlier bid is not kept.
         PlayerBids(1) = 0
-        ' In VB this line assigns 1 And CInt(RBIpass.Checked = False). CInt(True) is -1, with all
-        ' bits set, so the And leaves the bid unchanged, e.g. 12 And -1 = 12. A pass has already
-        ' returned above, so the mask never zeroes the bid here.
-        If RBTricks1.Checked = True Then PlayerBids(1) = 1 And CInt(RBIpass.Checked = False)
-        If RBTricks2.Checked = True Then PlayerBids(1) = 2 And CInt(RBIpass.Checked = False)
-        If RBTricks3.Checked = True Then PlayerBids(1) = 3 And CInt(RBIpass.Checked = False)
-        If RBTricks4.Checked = True Then PlayerBids(1) = 4 And CInt(RBIpass.Checked = False)
-        If RBTricks5.Checked = True Then PlayerBids(1) = 5 And CInt(RBIpass.Checked = False)
-        If RBTricks6.Checked = True Then PlayerBids(1) = 6 And CInt(RBIpass.Checked = False)
-        If RBTricks7.Checked = True Then PlayerBids(1) = 7 And CInt(RBIpass.Checked = False)
-        If RBTricks8.Checked = True Then PlayerBids(1) = 8 And CInt(RBIpass.Checked = False)
-        If RBTricks9.Checked = True Then PlayerBids(1) = 9 And CInt(RBIpass.Checked = False)
-        If RBTricks10.Checked = True Then PlayerBids(1) = 10 And CInt(RBIpass.Checked = False)
-        If RBTricks11.Checked = True Then PlayerBids(1) = 11 And CInt(RBIpass.Checked = False)
-        If RBTricks12.Checked = True Then PlayerBids(1) = 12 And CInt(RBIpass.Checked = False)
+        If RBTricks1.Checked = True Then PlayerBids(1) = 1
+        If RBTricks2.Checked = True Then PlayerBids(1) = 2
+        If RBTricks3.Checked = True Then PlayerBids(1) = 3
+        If RBTricks4.Checked = True Then PlayerBids(1) = 4
+        If RBTricks5.Checked = True Then PlayerBids(1) = 5
+        If RBTricks6.Checked = True Then PlayerBids(1) = 6
+        If RBTricks7.Checked = True Then PlayerBids(1) = 7
+        If RBTricks8.Checked = True Then PlayerBids(1) = 8
+        If RBTricks9.Checked = True Then PlayerBids(1) = 9
+        If RBTricks10.Checked = True Then PlayerBids(1) = 10
+        If RBTricks11.Checked = True Then PlayerBids(1) = 11
+        If RBTricks12.Checked = True Then PlayerBids(1) = 12
 
         If PlayerBids(1) > 0 Then
             ' Equal bids are also rejected, so a bid must be strictly higher than every other

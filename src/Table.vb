@@ -45,11 +45,11 @@ Partial Public Class Table
     End Sub
 
     Private Sub ViewGamesOneAndLostToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ViewGamesOneAndLostToolStripMenuItem.Click
-        Result = CShort(MBox(My.Settings.PlayerName + " your team has won games " + CStr(My.Settings.NGWP) + " against opposing team winning " + CStr(My.Settings.NGWOpp), "Right", "", "", 1, "Game Statistics."))
+        Result = MBox(My.Settings.PlayerName + " your team has won games " + CStr(My.Settings.NGWP) + " against opposing team winning " + CStr(My.Settings.NGWOpp), "Right", "", "", 1, "Game Statistics.")
     End Sub
 
     Private Sub EraseGameStatisticsToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EraseGameStatisticsToolStripMenuItem.Click
-        Result = CShort(MBox(My.Settings.PlayerName + " are you sure you wish to erase all results of games won and lost?", "Yes", "No", "", 2, "Really Erase?"))
+        Result = MBox(My.Settings.PlayerName + " are you sure you wish to erase all results of games won and lost?", "Yes", "No", "", 2, "Really Erase?")
         ' Any value of Message other than 0 leaves the statistics as they are.
         If Message <> 0 Then Exit Sub
         My.Settings.NGWOpp = 0
@@ -288,22 +288,22 @@ Partial Public Class Table
         ' diagonal stack. BringToFront in index order leaves the highest index on top.
         For I = 1 To 48
 
-            If Cards(CInt(I)).Position = CardWhere.TheDeck Then TheCards(CInt(I)).Visible = False
+            If Cards(I).Position = CardWhere.TheDeck Then TheCards(I).Visible = False
         Next
         For I = 1 To 48
-            If Cards(CInt(I)).Position = CardWhere.TheDeck Then
+            If Cards(I).Position = CardWhere.TheDeck Then
 
-                TheCards(CInt(I)).Image = My.Resources.CardBack
-                TheCards(CInt(I)).Update()
-                TheCards(CInt(I)).Location = New Point(Pt2, Pt1)
-                TheCards(CInt(I)).Visible = True
-                TheCards(CInt(I)).BringToFront()
-                TheCards(CInt(I)).Update()
+                TheCards(I).Image = My.Resources.CardBack
+                TheCards(I).Update()
+                TheCards(I).Location = New Point(Pt2, Pt1)
+                TheCards(I).Visible = True
+                TheCards(I).BringToFront()
+                TheCards(I).Update()
                 ' Pt2 + 0.75 is a Double and CShort rounds it to the nearest whole number, so each
                 ' deck card is offset by one pixel: x runs 300, 301, 302 and so on.
                 Pt2 = CShort(Pt2 + 0.75)
                 Pt1 = CShort(Pt1 + 0.75)
-                TheCards(CInt(I)).Visible = True
+                TheCards(I).Visible = True
             End If
         Next
     End Sub
@@ -319,9 +319,9 @@ Partial Public Class Table
         ' Every card is returned to TheDeck and turned face down, even if InitializeCards has
         ' already set it.
         For I = 1 To 48
-            TheCards(CInt(I)).Visible = False
+            TheCards(I).Visible = False
             Cards(I).Position = CardWhere.TheDeck
-            TheCards(CInt(I)).Image = My.Resources.CardBack
+            TheCards(I).Image = My.Resources.CardBack
 
         Next
         ActionCompleted = False
@@ -416,7 +416,7 @@ Partial Public Class Table
                 ' apart.
                 Y = 125
                 For E = 48 To 1 Step -1
-                    If Cards(CInt(E)).Position = CardWhere.HandW Then
+                    If Cards(E).Position = CardWhere.HandW Then
                         TheCards(E).Location = New Point(120, Y)
                         TheCards(E).Visible = True
                         TheCards(E).BringToFront()
@@ -431,8 +431,8 @@ Partial Public Class Table
                 ' North's cards form a row at y 50, starting at x 134 and spaced 25 pixels apart.
                 N = 134
                 For E = 48 To 1 Step -1
-                    If Cards(CInt(E)).Position = CardWhere.HandN Then
-                        TheCards(E).Location = New Point(CInt(N), 50)
+                    If Cards(E).Position = CardWhere.HandN Then
+                        TheCards(E).Location = New Point(N, 50)
                         TheCards(E).Image = My.Resources.CardBackNorth
                         TheCards(E).Visible = True
                         TheCards(E).BringToFront()
@@ -454,9 +454,9 @@ Partial Public Class Table
                 ' South's cards form a row at y 429, starting at x 100 and spaced 30 pixels apart.
                 W = 100
                 For I = 48 To 1 Step -1                             'South
-                    If Cards(CInt(I)).Position = CardWhere.HandS Then
-                        TheCards(I).Location = New Point(CInt(W), 429)
-                        TheCards(I).Image = Cards(CInt(I)).CardImage
+                    If Cards(I).Position = CardWhere.HandS Then
+                        TheCards(I).Location = New Point(W, 429)
+                        TheCards(I).Image = Cards(I).CardImage
                         TheCards(I).Visible = True
                         TheCards(I).BringToFront()
                         TheCards(I).Visible = True
@@ -477,13 +477,13 @@ Partial Public Class Table
         ' hearts, then spades. A carries over from pass to pass, so each group starts where the
         ' previous one ended; with three diamonds, clubs start at 110 + 3 * 30 = 200.
         For C = 48 To 1 Step -1
-            If Cards(CInt(C)).Position = CardWhere.HandS Then
-                If Cards(CInt(C)).TheSuit = Suits.Diamonds Then
-                    TheCards(CInt(C)).Location = New Point(CInt(A), 429)
-                    TheCards(CInt(C)).Image = Cards(CInt(C)).CardImage
-                    TheCards(CInt(C)).BringToFront()
-                    TheCards(CInt(C)).Visible = True
-                    TheCards(CInt(C)).Update()
+            If Cards(C).Position = CardWhere.HandS Then
+                If Cards(C).TheSuit = Suits.Diamonds Then
+                    TheCards(C).Location = New Point(A, 429)
+                    TheCards(C).Image = Cards(C).CardImage
+                    TheCards(C).BringToFront()
+                    TheCards(C).Visible = True
+                    TheCards(C).Update()
                     A = A + 30
                 End If
             End If
@@ -493,11 +493,11 @@ Partial Public Class Table
             If Cards(C).Position = CardWhere.HandS Then
                 If Cards(C).TheSuit = Suits.Clubs Then
                     If Cards(C).Rank <> Ranks.Jack Then
-                        TheCards(CInt(C)).Location = New Point(CInt(A), 429)
-                        TheCards(CInt(C)).Image = Cards(CInt(C)).CardImage
-                        TheCards(CInt(C)).BringToFront()
-                        TheCards(CInt(C)).Visible = True
-                        TheCards(CInt(C)).Update()
+                        TheCards(C).Location = New Point(A, 429)
+                        TheCards(C).Image = Cards(C).CardImage
+                        TheCards(C).BringToFront()
+                        TheCards(C).Visible = True
+                        TheCards(C).Update()
                         A = A + 30
                     End If
                 End If
@@ -507,15 +507,15 @@ Partial Public Class Table
         ' Club jacks are laid out after the other clubs, so they sit at the right-hand end of the
         ' trump group.
         For C = 48 To 1 Step -1
-            If Cards(CInt(C)).Position = CardWhere.HandS Then
+            If Cards(C).Position = CardWhere.HandS Then
                 If Cards(C).TheSuit = Suits.Clubs Then
 
-                    If Cards(CInt(C)).Rank = Ranks.Jack Then
-                        TheCards(CInt(C)).Location = New Point(CInt(A), 429)
-                        TheCards(CInt(C)).Image = Cards(CInt(C)).CardImage
-                        TheCards(CInt(C)).BringToFront()
-                        TheCards(CInt(C)).Visible = True
-                        TheCards(CInt(C)).Update()
+                    If Cards(C).Rank = Ranks.Jack Then
+                        TheCards(C).Location = New Point(A, 429)
+                        TheCards(C).Image = Cards(C).CardImage
+                        TheCards(C).BringToFront()
+                        TheCards(C).Visible = True
+                        TheCards(C).Update()
                         A = A + 30
                     End If
                 End If
@@ -527,7 +527,7 @@ Partial Public Class Table
         For C = 48 To 1 Step -1
             If Cards(C).Position = CardWhere.HandS Then
                 If Cards(C).TheSuit = Suits.Hearts Then
-                    TheCards(C).Location = New Point(CInt(A), 429)
+                    TheCards(C).Location = New Point(A, 429)
                     TheCards(C).Image = Cards(C).CardImage
                     TheCards(C).BringToFront()
                     TheCards(C).Visible = True
@@ -540,7 +540,7 @@ Partial Public Class Table
         For C = 48 To 1 Step -1
             If Cards(C).Position = CardWhere.HandS Then
                 If Cards(C).TheSuit = Suits.Spades Then
-                    TheCards(C).Location = New Point(CInt(A), 429)
+                    TheCards(C).Location = New Point(A, 429)
                     TheCards(C).Image = Cards(C).CardImage
                     TheCards(C).BringToFront()
                     TheCards(C).Visible = True
