@@ -262,7 +262,6 @@ Partial Public Class Table
     ''' </summary>
     Private Function ComputerBid(ByVal Who As Players) As Integer
 
-        Dim ReturnValue As Integer = 0
         Dim DiamondPts As Integer = 0
         Dim ClubsPts As Integer = 0
         Dim HeartsPts As Integer = 0
@@ -293,11 +292,6 @@ Partial Public Class Table
         End Select
         ' Bidding uses a fixed 750 ms delay. GetBidWho later puts the configured speed back.
         DelayMS = 750
-        ReturnValue = 0
-        DiamondPts = 0
-        ClubsPts = 0
-        HeartsPts = 0
-        SpadesPts = 0
         DiamondPts = GetPointsTrumps(Who, Suits.Diamonds)
         ClubsPts = GetPointsTrumps(Who, Suits.Clubs)
         HeartsPts = GetPointsTrumps(Who, Suits.Hearts)

@@ -10,7 +10,7 @@ Partial Public Class Table
         'first take time to initialize ALL the cards to know they are NOT play for the 1st card here
         InitializeCards()
 
-        Dim SuitCtr, RankCtr As Byte
+        Dim SuitCtr As Byte
 
         ' CurJ is only the index for the final scan from 1 To 48, and a Short holds that range.
         Dim CurJ As Short 'current card counter

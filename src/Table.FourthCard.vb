@@ -1,4 +1,3 @@
-Imports System.Media
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 
