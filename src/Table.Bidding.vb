@@ -7,7 +7,7 @@ Partial Public Class Table
         ' bidder's team takes the bidder's bid and the other team's total is zeroed, so after this
         ' call only one team holds a bid. PlayerBids is indexed 1 South, 2 West, 3 North, 4 East.
         If Who = Players.East Then
-            TeamBidW = PlayerBids(4)
+            TeamBidW = PlayerBids(East)
             TeambidP = 0
             If WhichSuit = Suits.Diamonds Then
                 Trumps = Suits.Diamonds
@@ -26,7 +26,7 @@ Partial Public Class Table
                 UpdateStatus("No Trumps are currently bid.", 1)
             End If
         ElseIf Who = Players.South Then
-            TeambidP = PlayerBids(1)
+            TeambidP = PlayerBids(South)
             TeamBidW = 0
             If WhichSuit = Suits.Diamonds Then
                 Trumps = Suits.Diamonds
@@ -46,7 +46,7 @@ Partial Public Class Table
             End If
 
         ElseIf Who = Players.North Then
-            TeambidP = PlayerBids(3)
+            TeambidP = PlayerBids(North)
             TeamBidW = 0
             If WhichSuit = Suits.Diamonds Then
                 Trumps = Suits.Diamonds
@@ -65,7 +65,7 @@ Partial Public Class Table
                 UpdateStatus("No Trumps are currently bid.", 1)
             End If
         ElseIf Who = Players.West Then
-            TeamBidW = PlayerBids(2)
+            TeamBidW = PlayerBids(West)
             TeambidP = 0
             If WhichSuit = Suits.Diamonds Then
                 Trumps = Suits.Diamonds
@@ -257,8 +257,7 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Returns the number of tricks a computer seat bids, or 0 for a pass. When it bids, it also
-    ''' records the chosen suit in BidSuit(Who). GetBidWho reads BidSuit at 1 South, 2 West, 3
-    ''' North, 4 East, so the Players values must equal those indices.
+    ''' records the chosen suit in BidSuit(Who), where GetBidWho reads it for the same seat.
     ''' </summary>
     Private Function ComputerBid(ByVal Who As Players) As Integer
 
@@ -270,22 +269,22 @@ Partial Public Class Table
         Select Case Who
             Case Players.West
                 UpdateStatus(My.Settings.WestName & " is making a bid.", 1)
-                ' West passes without scoring when its partner East (index 4) already holds a bid.
-                ' North checks South (1) and East checks West (2) the same way. BidSuit is left
-                ' untouched on this path.
-                If PlayerBids(4) > 0 Then
+                ' West passes without scoring when its partner East already holds a bid. North
+                ' checks South and East checks West the same way. BidSuit is left untouched on
+                ' this path.
+                If PlayerBids(East) > 0 Then
                     ComputerBid = 0
                     Exit Function
                 End If
             Case Players.North
                 UpdateStatus(My.Settings.PartnerName & " is making a bid.", 1)
-                If PlayerBids(1) > 0 Then
+                If PlayerBids(South) > 0 Then
                     ComputerBid = 0
                     Exit Function
                 End If
             Case Players.East
                 UpdateStatus(My.Settings.EastName & " is making a bid.", 1)
-                If PlayerBids(2) > 0 Then
+                If PlayerBids(West) > 0 Then
                     ComputerBid = 0
                     Exit Function
                 End If
@@ -454,62 +453,62 @@ Partial Public Class Table
                 PlayerHasBid = False
                 ' A zero bid from the bid box means South passed. South's bid is not compared with
                 ' the other seats' bids here.
-                If PlayerBids(1) = 0 Then
+                If PlayerBids(South) = 0 Then
                     UpdateStatus(My.Settings.PlayerName & " has passed", 1)
                     LblPBid.Text = "I PASS"
                     PauseIt()
                     PlayBeep()
                 Else
-                    UpdateStatus(My.Settings.PlayerName & " has bid " & PlayerBids(1), 1)
-                    LblPBid.Text = My.Settings.PlayerName & " Bid " & PlayerBids(1)
-                    PlaceTrumpsImg(Who, BidSuit(1))
+                    UpdateStatus(My.Settings.PlayerName & " has bid " & PlayerBids(South), 1)
+                    LblPBid.Text = My.Settings.PlayerName & " Bid " & PlayerBids(South)
+                    PlaceTrumpsImg(Who, BidSuit(South))
                     PauseIt()
                     PlayBeep()
                 End If
             Case Players.West
-                PlayerBids(2) = ComputerBid(Players.West)
+                PlayerBids(West) = ComputerBid(Players.West)
                 ' A computer bid stands only if it is strictly higher than all three other seats.
                 ' A bid equal to the current highest counts as a pass.
-                If PlayerBids(2) > PlayerBids(3) And PlayerBids(2) > PlayerBids(4) And PlayerBids(2) > PlayerBids(1) Then
-                    UpdateStatus(My.Settings.WestName & " has bid " & PlayerBids(2), 1)
-                    LblWBid.Text = " Bid " & PlayerBids(2)
-                    PlaceTrumpsImg(Who, BidSuit(2))
+                If PlayerBids(West) > PlayerBids(North) And PlayerBids(West) > PlayerBids(East) And PlayerBids(West) > PlayerBids(South) Then
+                    UpdateStatus(My.Settings.WestName & " has bid " & PlayerBids(West), 1)
+                    LblWBid.Text = " Bid " & PlayerBids(West)
+                    PlaceTrumpsImg(Who, BidSuit(West))
                     PauseIt()
                     PlayBeep()
                 Else
                     ' A bid that does not stand is reset to 0. The later seats' strict comparisons
                     ' and the partner checks in ComputerBid then treat this seat as having passed.
-                    PlayerBids(2) = 0
+                    PlayerBids(West) = 0
                     UpdateStatus(My.Settings.WestName & " has Passed", 1)
                     LblWBid.Text = " PASS"
                     PauseIt()
                     PlayBeep()
                 End If
             Case Players.East
-                PlayerBids(4) = ComputerBid(Players.East)
-                If PlayerBids(4) > PlayerBids(3) And PlayerBids(4) > PlayerBids(2) And PlayerBids(4) > PlayerBids(1) Then
-                    UpdateStatus(My.Settings.EastName & " has bid " & PlayerBids(4), 1)
-                    LblBidE.Text = " Bid " & PlayerBids(4)
-                    PlaceTrumpsImg(Who, BidSuit(4))
+                PlayerBids(East) = ComputerBid(Players.East)
+                If PlayerBids(East) > PlayerBids(North) And PlayerBids(East) > PlayerBids(West) And PlayerBids(East) > PlayerBids(South) Then
+                    UpdateStatus(My.Settings.EastName & " has bid " & PlayerBids(East), 1)
+                    LblBidE.Text = " Bid " & PlayerBids(East)
+                    PlaceTrumpsImg(Who, BidSuit(East))
                     PauseIt()
                     PlayBeep()
                 Else
-                    PlayerBids(4) = 0
+                    PlayerBids(East) = 0
                     UpdateStatus(My.Settings.EastName & " has Passed", 1)
                     LblBidE.Text = " PASS"
                     PauseIt()
                     PlayBeep()
                 End If
             Case Players.North
-                PlayerBids(3) = ComputerBid(Players.North)
-                If PlayerBids(3) > PlayerBids(4) And PlayerBids(3) > PlayerBids(2) And PlayerBids(3) > PlayerBids(1) Then
-                    UpdateStatus(My.Settings.PartnerName & " has bid " & PlayerBids(3), 1)
-                    LblBidN.Text = My.Settings.PartnerName & " Bid " & PlayerBids(3)
-                    PlaceTrumpsImg(Who, BidSuit(3))
+                PlayerBids(North) = ComputerBid(Players.North)
+                If PlayerBids(North) > PlayerBids(East) And PlayerBids(North) > PlayerBids(West) And PlayerBids(North) > PlayerBids(South) Then
+                    UpdateStatus(My.Settings.PartnerName & " has bid " & PlayerBids(North), 1)
+                    LblBidN.Text = My.Settings.PartnerName & " Bid " & PlayerBids(North)
+                    PlaceTrumpsImg(Who, BidSuit(North))
                     PauseIt()
                     PlayBeep()
                 Else
-                    PlayerBids(3) = 0
+                    PlayerBids(North) = 0
                     UpdateStatus(My.Settings.PartnerName & " has Passed", 1)
                     LblBidN.Text = " PASS"
                     PauseIt()

@@ -461,61 +461,59 @@ Partial Public Class Table
 
     ''' <summary>
     ''' Credits the trick to the seat in PlayerHighestCardPlayed and makes that seat lead next.
-    ''' Seats 1 and 3 add to PTeamTricks, and seats 2 and 4 add to WTeamTricks. Any other value
+    ''' South and North add to PTeamTricks, and West and East add to WTeamTricks. Any other value
     ''' changes nothing, and PlayerLeading keeps its old seat.
     ''' </summary>
     Private Sub ShowTheTricks()
 
         Select Case PlayerHighestCardPlayed
-            Case 2
+            Case Players.West
                 UpdateStatus(My.Settings.WestName & " won that trick - see scores to right.", 1)
 
                 ' The seat count and the team count both rise by 1, so with both starting at 0 the
                 ' team total is the sum of its two seats. For example, West on 2 and East on 3
                 ' give WTeamTricks 5.
-                Tricks(2) = Tricks(2) + 1
+                Tricks(West) = Tricks(West) + 1
                 WTeamTricks = WTeamTricks + 1
 
                 ' Labels are rewritten only after the counters change, so the display always shows
                 ' the new totals.
                 LblWTeamTricks.Text = " Tricks: " & WTeamTricks
 
-                LblWTricks.Text = "Tricks: " & Tricks(2)
+                LblWTricks.Text = "Tricks: " & Tricks(West)
                 PlayerLeading = Players.West
-            Case 4
+            Case Players.East
 
                 UpdateStatus(My.Settings.EastName & " won that trick - see scores to right.", 1)
 
-                Tricks(4) = Tricks(4) + 1
+                Tricks(East) = Tricks(East) + 1
                 WTeamTricks = WTeamTricks + 1
 
                 LblWTeamTricks.Text = " Tricks: " & WTeamTricks
 
 
-                LblETricks.Text = "Tricks: " & Tricks(4)
+                LblETricks.Text = "Tricks: " & Tricks(East)
                 PlayerLeading = Players.East
-            Case 1
-                ' Seat 1 is the human player, and the lead goes to Players.South, so seat 1 and
-                ' South must stay the same seat.
+            Case Players.South
                 UpdateStatus(My.Settings.PlayerName & " won that trick - see scores to right.", 1)
 
-                Tricks(1) = Tricks(1) + 1
+                Tricks(South) = Tricks(South) + 1
                 PTeamTricks = PTeamTricks + 1
 
                 LblYourTeamTricks.Text = " Tricks: " & PTeamTricks
 
-                LblPTricks.Text = "Tricks: " & Tricks(1)
+                LblPTricks.Text = "Tricks: " & Tricks(South)
                 PlayerLeading = Players.South
-            Case 3
+            Case Players.North
 
                 UpdateStatus(My.Settings.PartnerName & " won that trick - see scores to right.", 1)
 
-                Tricks(3) = Tricks(3) + 1
+                Tricks(North) = Tricks(North) + 1
                 PTeamTricks = PTeamTricks + 1
 
                 LblYourTeamTricks.Text = " Tricks: " & PTeamTricks
 
-                LblNTricks.Text = "Tricks: " & Tricks(3)
+                LblNTricks.Text = "Tricks: " & Tricks(North)
                 PlayerLeading = Players.North
 
         End Select

@@ -73,7 +73,7 @@ Partial Public Class Table
         End If
         ' Uses Value where the no-trump block uses Rank, so the two blocks can order the same
         ' cards differently.
-        If Trumps <= 5 Then
+        If Trumps <= Suits.NoSuit Then
             If PlayingWhatPosition = 1 Then
                 StartCard = WhatCard
                 StartSuit = Cards(WhatCard).TheSuit

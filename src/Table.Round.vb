@@ -250,11 +250,11 @@ Partial Public Class Table
 
         ' A bid above zero for a team marks it as the bidding team for this hand.
         If TeamBidW > 0 Then
-            ' Seats 2 and 4 are counted as the opponents and 1 and 3 as the player's team. For
-            ' example, a bid of 7 with 4 + 4 tricks adds 8, while 6 tricks taken subtracts the 7
-            ' bid.
-            TrickPointsA = Tricks(2) + Tricks(4)
-            TrickPointsP = Tricks(3) + Tricks(1)
+            ' West and East are counted as the opponents and South and North as the player's
+            ' team. For example, a bid of 7 with 4 + 4 tricks adds 8, while 6 tricks taken
+            ' subtracts the 7 bid.
+            TrickPointsA = Tricks(West) + Tricks(East)
+            TrickPointsP = Tricks(North) + Tricks(South)
 
             If TrickPointsA >= TeamBidW Then
                 WTeamScores += TrickPointsA
@@ -312,8 +312,8 @@ Partial Public Class Table
         End If
 
         If TeambidP > 0 Then
-            TrickPointsA = Tricks(2) + Tricks(4)
-            TrickPointsP = Tricks(3) + Tricks(1)
+            TrickPointsA = Tricks(West) + Tricks(East)
+            TrickPointsP = Tricks(North) + Tricks(South)
 
             If TrickPointsP >= TeambidP Then
                 PTeamScores += TrickPointsP
@@ -363,7 +363,7 @@ Partial Public Class Table
         If RBIpass.Checked = True Then
             ' A pass records 0 for this seat and clears every button, including Pass itself, so
             ' the next bidding turn starts blank.
-            PlayerBids(1) = 0
+            PlayerBids(South) = 0
             PlayerHasBid = True
             LblPBid.Text = My.Settings.PlayerName & "PASS"
             UpdateStatus(My.Settings.PlayerName & " has passed", 1)
@@ -392,24 +392,24 @@ Partial Public Class Table
         End If
 
         ' Only the tricks button checked now sets the bid, so a refused earlier bid is not kept.
-        PlayerBids(1) = 0
-        If RBTricks1.Checked = True Then PlayerBids(1) = 1
-        If RBTricks2.Checked = True Then PlayerBids(1) = 2
-        If RBTricks3.Checked = True Then PlayerBids(1) = 3
-        If RBTricks4.Checked = True Then PlayerBids(1) = 4
-        If RBTricks5.Checked = True Then PlayerBids(1) = 5
-        If RBTricks6.Checked = True Then PlayerBids(1) = 6
-        If RBTricks7.Checked = True Then PlayerBids(1) = 7
-        If RBTricks8.Checked = True Then PlayerBids(1) = 8
-        If RBTricks9.Checked = True Then PlayerBids(1) = 9
-        If RBTricks10.Checked = True Then PlayerBids(1) = 10
-        If RBTricks11.Checked = True Then PlayerBids(1) = 11
-        If RBTricks12.Checked = True Then PlayerBids(1) = 12
+        PlayerBids(South) = 0
+        If RBTricks1.Checked = True Then PlayerBids(South) = 1
+        If RBTricks2.Checked = True Then PlayerBids(South) = 2
+        If RBTricks3.Checked = True Then PlayerBids(South) = 3
+        If RBTricks4.Checked = True Then PlayerBids(South) = 4
+        If RBTricks5.Checked = True Then PlayerBids(South) = 5
+        If RBTricks6.Checked = True Then PlayerBids(South) = 6
+        If RBTricks7.Checked = True Then PlayerBids(South) = 7
+        If RBTricks8.Checked = True Then PlayerBids(South) = 8
+        If RBTricks9.Checked = True Then PlayerBids(South) = 9
+        If RBTricks10.Checked = True Then PlayerBids(South) = 10
+        If RBTricks11.Checked = True Then PlayerBids(South) = 11
+        If RBTricks12.Checked = True Then PlayerBids(South) = 12
 
-        If PlayerBids(1) > 0 Then
+        If PlayerBids(South) > 0 Then
             ' Equal bids are also rejected, so a bid must be strictly higher than every other
             ' seat's. The trump choice is left checked for the retry.
-            If PlayerBids(2) >= PlayerBids(1) Or PlayerBids(4) >= PlayerBids(1) Or PlayerBids(3) >= PlayerBids(1) Then
+            If PlayerBids(West) >= PlayerBids(South) Or PlayerBids(East) >= PlayerBids(South) Or PlayerBids(North) >= PlayerBids(South) Then
                 ModMessagMsgBox.Result = MBox(My.Settings.PlayerName & " there is already a higher or equal bid, please try again or Pass", "Right", , , 1, "Try Again")
                 ' PlayerHasBid stays False on every refusal, so the bid is not treated as made.
                 PlayerHasBid = False
@@ -430,7 +430,7 @@ Partial Public Class Table
             End If
 
         End If
-        If PlayerBids(1) > 0 Then
+        If PlayerBids(South) > 0 Then
             ' A tricks bid without a trump is refused, and only the tricks buttons are cleared, so
             ' the player must pick the number again.
             If Not RBDiamonds.Checked And Not RBHearts.Checked And Not RBClubs.Checked And Not RBSpades.Checked And Not RBNoTrumps.Checked Then
@@ -453,7 +453,7 @@ Partial Public Class Table
             End If
         End If
 
-        If PlayerBids(1) = 0 Then
+        If PlayerBids(South) = 0 Then
             ' A trump with no tricks value is refused, and only the suit buttons are cleared.
             If RBDiamonds.Checked Or RBHearts.Checked Or RBClubs.Checked Or RBSpades.Checked Or RBNoTrumps.Checked Then
                 PlayerHasBid = False
@@ -472,7 +472,7 @@ Partial Public Class Table
 
         ' RBIpass is always False by this point because a pass returned earlier, so this fires
         ' whenever no tricks value was chosen.
-        If PlayerBids(1) = 0 And RBIpass.Checked = False Then
+        If PlayerBids(South) = 0 And RBIpass.Checked = False Then
             'first bid of round not passed
             PlayerHasBid = False
             ModMessagMsgBox.Result = MBox(My.Settings.PlayerName & " you must bid to make some tricks or click on Pass", "Right", , , 1, "Try Again")
@@ -482,23 +482,23 @@ Partial Public Class Table
         ' If more than one suit button were checked, the first one in this order is the one
         ' recorded. No Trumps is stored as Suits.NoSuit.
         If RBDiamonds.Checked Then
-            BidSuit(1) = Suits.Diamonds
+            BidSuit(South) = Suits.Diamonds
             RBIpass.Checked = False
         ElseIf RBClubs.Checked Then
             RBIpass.Checked = False
-            BidSuit(1) = Suits.Clubs
+            BidSuit(South) = Suits.Clubs
         ElseIf RBHearts.Checked Then
             RBIpass.Checked = False
-            BidSuit(1) = Suits.Hearts
+            BidSuit(South) = Suits.Hearts
         ElseIf RBSpades.Checked Then
             RBIpass.Checked = False
-            BidSuit(1) = Suits.Spades
+            BidSuit(South) = Suits.Spades
         ElseIf RBNoTrumps.Checked Then
             RBIpass.Checked = False
-            BidSuit(1) = Suits.NoSuit
+            BidSuit(South) = Suits.NoSuit
         End If
 
-        LblPTricks.Text = "Tricks " & PlayerBids(1)
+        LblPTricks.Text = "Tricks " & PlayerBids(South)
         PlayerHasBid = True
         RBTricks1.Checked = False
         RBTricks2.Checked = False
