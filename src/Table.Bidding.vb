@@ -248,8 +248,6 @@ Partial Public Class Table
                 End If
             Next I
             ReturnValue = PointsSpades
-        Else
-
         End If
 
         Return ReturnValue

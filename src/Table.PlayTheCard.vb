@@ -38,9 +38,7 @@ Partial Public Class Table
                         ' Returning here skips the trump block below once this card has been
                         ' recorded as the winner.
                         Return
-                    Else
                     End If
-                Else
                 End If
             ElseIf PlayingWhatPosition = 3 Then
                 ThirdCard = WhatCard
@@ -52,9 +50,7 @@ Partial Public Class Table
                         HighestCardPlayedSoFar = ThirdCard
                         PlayerHighestCardPlayed = PlayingThird
                         Return
-                    Else
                     End If
-                Else
                 End If
             ElseIf PlayingWhatPosition = 4 Then
                 FourthCard = WhatCard
@@ -64,11 +60,8 @@ Partial Public Class Table
                         HighestCardPlayedSoFar = FourthCard
                         PlayerHighestCardPlayed = PlayingFourth
                         Return
-                    Else
                     End If
-                Else
                 End If
-            Else
             End If
         End If
         ' Uses Value where the no-trump block uses Rank, so the two blocks can order the same
@@ -86,9 +79,7 @@ Partial Public Class Table
                     If Cards(SecondCard).Value > Cards(StartCard).Value Then
                         HighestCardPlayedSoFar = SecondCard
                         PlayerHighestCardPlayed = PlayingSecond
-                    Else
                     End If
-                Else
                 End If
                 ' A trump on a non-trump lead wins whatever its Value. Because this runs after the
                 ' same-suit check, a low trump still takes the lead from a higher card of the led
@@ -96,7 +87,6 @@ Partial Public Class Table
                 If StartSuit <> Trumps And SecondSuit = Trumps Then
                     HighestCardPlayedSoFar = SecondCard
                     PlayerHighestCardPlayed = PlayingSecond
-                Else
                 End If
             ElseIf PlayingWhatPosition = 3 Then
                 ThirdCard = WhatCard
@@ -105,16 +95,13 @@ Partial Public Class Table
                     If Cards(ThirdCard).Value > Cards(HighestCardPlayedSoFar).Value Then
                         HighestCardPlayedSoFar = ThirdCard
                         PlayerHighestCardPlayed = PlayingThird
-                    Else
                     End If
-                Else
                 End If
                 ' Trump beats a winning non-trump card. If the winner is already a trump, only the
                 ' same-suit Value comparison above can replace it.
                 If Cards(HighestCardPlayedSoFar).TheSuit <> Trumps And ThirdSuit = Trumps Then
                     HighestCardPlayedSoFar = ThirdCard
                     PlayerHighestCardPlayed = PlayingThird
-                Else
                 End If
             ElseIf PlayingWhatPosition = 4 Then
                 FourthCard = WhatCard
@@ -123,18 +110,13 @@ Partial Public Class Table
                     If Cards(FourthCard).Value > Cards(HighestCardPlayedSoFar).Value Then
                         HighestCardPlayedSoFar = FourthCard
                         PlayerHighestCardPlayed = PlayingFourth
-                    Else
                     End If
-                Else
                 End If
                 If Cards(HighestCardPlayedSoFar).TheSuit <> Trumps And FourthSuit = Trumps Then
                     HighestCardPlayedSoFar = FourthCard
                     PlayerHighestCardPlayed = PlayingFourth
-                Else
                 End If
-            Else
             End If
-        Else
         End If
     End Sub
     Private Function PlayerHasStartSuit(ByVal Who As Players) As Boolean
