@@ -1,7 +1,6 @@
 Partial Public Class Table
     Inherits System.Windows.Forms.Form
 
-    'FORM 1 CODES'
     Private Sub PlaceTrumpsImg(ByVal Who As Players, ByVal WhichSuit As Suits)
         ' East and West share the team total TeamBidW, and South and North share TeambidP. The
         ' bidder's team takes the bidder's bid and the other team's total is zeroed, so after this

@@ -5,7 +5,7 @@ Partial Public Class Table
     ''' Chooses and plays the fourth card of the trick for Who. Every successful path sets
     ''' FourthCard and FourthSuit, then calls PlayTheCard at position 4 and exits at once.
     ''' </summary>
-    Private Sub PlayFourCard(ByVal Who As Players)
+    Private Sub PlayFourthCard(ByVal Who As Players)
         InitializeCards()
         Dim t As Boolean
         Dim c As Short

@@ -134,7 +134,7 @@ Partial Public Class Table
                 PlayThirdCard(Players.North)
                 PauseIt()
                 PlayingFourth = Players.East
-                PlayFourCard(Players.East)
+                PlayFourthCard(Players.East)
                 PauseIt()
                 ShowTheTricks()
                 ' The button is shown before the wait so the player has a way to move on. The loop
@@ -196,7 +196,7 @@ Partial Public Class Table
                         PlayersTurn = False
                         PauseIt()
                         PlayingFourth = Players.West
-                        PlayFourCard(Players.West)
+                        PlayFourthCard(Players.West)
                         ShowTheTricks()
                         CmdNextTrick.Visible = True
                         CmdNextTrick.BringToFront()
@@ -223,7 +223,7 @@ Partial Public Class Table
                         PlayingThird = Players.West
                         PlayThirdCard(Players.West)
                         PlayingFourth = Players.North
-                        PlayFourCard(Players.North)
+                        PlayFourthCard(Players.North)
                         ShowTheTricks()
                         CmdNextTrick.Visible = True
                         CmdNextTrick.BringToFront()

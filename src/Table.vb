@@ -28,14 +28,14 @@ Partial Public Class Table
     Sub SortPlacePack()
         Dim i As Integer
         For i = 1 To 48                         'sort and place pack of cards
-            [Card] = New System.Windows.Forms.PictureBox()
+            Card = New System.Windows.Forms.PictureBox()
             Cards(i).Position = CardWhere.TheDeck
-            [Card].Image = My.Resources.CardBack
-            [Card].Size = New System.Drawing.Size(54, 73)
-            [Card].Tag = i
-            [Card].Parent = Me
-            AddHandler [Card].Click, AddressOf card_Click
-            TheCards(i) = [Card]
+            Card.Image = My.Resources.CardBack
+            Card.Size = New System.Drawing.Size(54, 73)
+            Card.Tag = i
+            Card.Parent = Me
+            AddHandler Card.Click, AddressOf card_Click
+            TheCards(i) = Card
             TheCards(i).Visible = False
         Next
     End Sub

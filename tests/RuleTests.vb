@@ -58,7 +58,7 @@ Public Class RuleTests
                     ' as a computer seat with the other ace of diamonds and the nine of clubs, follows
                     Assert.Equal({Players.West, Players.North, Players.North}, Trick({17, 15, 1}))
                     Cards(2).Position = ModVariables.CardWhere.HandS : Cards(23).Position = ModVariables.CardWhere.HandS
-                    RunPrivate("PlayFourCard", Players.South)
+                    RunPrivate("PlayFourthCard", Players.South)
                     Assert.Equal(23, FourthCard)
                 End Sub)
     End Sub
